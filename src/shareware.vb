@@ -41,7 +41,7 @@ Module shareware
             DateNewReg = DateAdd(DateInterval.Day, CDbl(PartLongAbstand), DateOldReg)
             ' Example: if the first start was stored on day D, the limit is D+7. On day D this
             ' gives 7, on day D+7 it gives 0, and later days go negative.
-            Datevergleich = DateDiff(DateInterval.Day, Now, DateNewReg, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+            Datevergleich = DateDiff(DateInterval.Day, Today, DateNewReg, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
             If (Datevergleich >= 0) And (Datevergleich <= PartLongAbstand) Then
                 'Abfrage des Datumsabstands
                 If cerun402.Sprache = 0 Then B = (Datevergleich + 1) & " Tage"
