@@ -20,8 +20,10 @@ Public Class Sound
     End Sub
 
     Private Shared Function Start(ByVal file As String) As System.Media.SoundPlayer
-        If Not Player Is Nothing Then Player.Stop()
+        ' The new player takes the place before the old one stops, so the old loop sees it and ends.
+        Dim Alt As System.Media.SoundPlayer = Player
         Player = New System.Media.SoundPlayer(file)
+        If Not Alt Is Nothing Then Alt.Stop()
         Return Player
     End Function
 End Class
