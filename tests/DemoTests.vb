@@ -21,15 +21,11 @@ Public Class DemoTests
     End Sub
 
     <Fact>
-    Sub ExpiredDemoEndsTheProgram()
+    Sub ExpiredDemoOrCopiesThatDifferEndTheProgram()
         Dim form As Form1 = Start("de-DE", 8, 8)
         Assert.StartsWith("Die 7-Tage Demo ist abgelaufen.", Message)
         Assert.False(form.Visible)
-    End Sub
-
-    <Fact>
-    Sub CopiesThatDifferEndTheProgram()
-        Dim form As Form1 = Start("en-US", 0, 1)
+        form = Start("en-US", 0, 1)
         Assert.StartsWith("The 7-days demo has expired.", Message)
         Assert.False(form.Visible)
     End Sub
