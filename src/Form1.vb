@@ -73,10 +73,8 @@ Public Class Form1
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'On Play For Loop
-        Dim Select_expression As Object
-        Select_expression = ComboBox1.SelectedIndex
         Dim Ton As New Sound
-        Select Case Select_expression
+        Select Case ComboBox1.SelectedIndex
             'Case Stechmücken, Flöhe
             Case 0, 1
                 Ton.Play(Pfad & "sin-07KHz.wav")
@@ -118,11 +116,9 @@ Public Class Form1
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' Combobox
-        Dim Select_expression As Object
-        Select_expression = ComboBox1.SelectedIndex
         ' Only Label5 is updated here; there is no Sound call, so a running tone is not changed by
         ' a new selection.
-        Select Case Select_expression
+        Select Case ComboBox1.SelectedIndex
             'Case Stechmücken, Flöhe
             Case 0, 1
                 ' These Label5 texts must match the ones set in PictureBox2_Click for the same
@@ -147,12 +143,10 @@ Public Class Form1
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         'On Play For Loop
-        Dim Select_expression As Object
-        Select_expression = ComboBox1.SelectedIndex
         Dim Ton As New Sound
         ' With no selection SelectedIndex is -1, which matches no case: nothing is played and
         ' Label5 is unchanged, but Timer1 is still enabled.
-        Select Case Select_expression
+        Select Case ComboBox1.SelectedIndex
                 'Case Stechmücken, Flöhe
             Case 0, 1
                 Ton.Play(Pfad & "sin-07KHz.wav")
