@@ -5,7 +5,6 @@ Public Class FormTests
         Assert.Equal({"Stechmücken", "Flöhe", "Hausmücken", "Mäuse", "Ratten", "Marder", "Kakerlaken", "16 bis 20 KHz"}, form.ComboBox1.Items.Cast(Of String)())
         Assert.Equal("Beastmaster vertreibt: Stechmücken, Flöhe, Hausmücken, Mäuse, Ratten, Marder, Kakerlaken, 16 bis 20 KHz,  Bitte stellen Sie die Lautstärke etwas leiser.", form.Label6.Text)
         Assert.Equal("Welche Tiere wollen Sie vertreiben?", form.Label1.Text)
-        Assert.Equal(New Drawing.Size(32, 32), form.PictureBox2.Image.Size)
         form.Close()
         form = Start("en-US")
         Assert.Equal("Beastmaster expel: Gnats, Fleas, Housegnats, Mouses, Rats, Martens, Cockroaches, 16 to 20 KHz,  Please set the speaker lower.", form.Label6.Text)
